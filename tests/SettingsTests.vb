@@ -15,6 +15,20 @@ Public Class SettingsTests
         Return form
     End Function
 
+    Private Shared Sub StoreSettings(enigma As String)
+        SaveSetting("DreamRemote", "settings", "adres", "dreambox.local")
+        SaveSetting("DreamRemote", "settings", "enigma", enigma)
+        SaveSetting("DreamRemote", "settings", "username", "root")
+        SaveSetting("DreamRemote", "settings", "password", "dreambox")
+    End Sub
+
+    Private Shared Sub AssertStored(enigma As String)
+        Assert.Equal("dreambox.local", GetSetting("DreamRemote", "settings", "adres"))
+        Assert.Equal(enigma, GetSetting("DreamRemote", "settings", "enigma"))
+        Assert.Equal("root", GetSetting("DreamRemote", "settings", "username"))
+        Assert.Equal("dreambox", GetSetting("DreamRemote", "settings", "password"))
+    End Sub
+
     Private Shared Sub ClickOk(form As Form)
         CType(form.Controls("Button1"), Button).PerformClick()
     End Sub
@@ -47,10 +61,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub LoadShowsTheStoredSettings()
-        SaveSetting("DreamRemote", "settings", "adres", "dreambox.local")
-        SaveSetting("DreamRemote", "settings", "enigma", "2")
-        SaveSetting("DreamRemote", "settings", "username", "root")
-        SaveSetting("DreamRemote", "settings", "password", "dreambox")
+        StoreSettings("2")
         Dim form = ShowSettings()
         Assert.Equal("dreambox.local", form.Controls("TextBox1").Text)
         Assert.True(Radio(form, "rb2").Checked)
@@ -68,10 +79,7 @@ Public Class SettingsTests
         form.Controls("tbPassword").Text = "dreambox"
         ClickOk(form)
         Assert.False(form.Visible)
-        Assert.Equal("dreambox.local", GetSetting("DreamRemote", "settings", "adres"))
-        Assert.Equal("2", GetSetting("DreamRemote", "settings", "enigma"))
-        Assert.Equal("root", GetSetting("DreamRemote", "settings", "username"))
-        Assert.Equal("dreambox", GetSetting("DreamRemote", "settings", "password"))
+        AssertStored("2")
     End Sub
 
     <Theory>
@@ -95,20 +103,14 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub EmptyFieldsAndNoGenerationKeepWhatIsStored()
-        SaveSetting("DreamRemote", "settings", "adres", "dreambox.local")
-        SaveSetting("DreamRemote", "settings", "enigma", "1")
-        SaveSetting("DreamRemote", "settings", "username", "root")
-        SaveSetting("DreamRemote", "settings", "password", "dreambox")
+        StoreSettings("1")
         Dim form = ShowSettings()
         form.Controls("TextBox1").Text = ""
         Radio(form, "rb1").Checked = False
         form.Controls("tbUser").Text = ""
         form.Controls("tbPassword").Text = ""
         ClickOk(form)
-        Assert.Equal("dreambox.local", GetSetting("DreamRemote", "settings", "adres"))
-        Assert.Equal("1", GetSetting("DreamRemote", "settings", "enigma"))
-        Assert.Equal("root", GetSetting("DreamRemote", "settings", "username"))
-        Assert.Equal("dreambox", GetSetting("DreamRemote", "settings", "password"))
+        AssertStored("1")
     End Sub
 
 End Class
